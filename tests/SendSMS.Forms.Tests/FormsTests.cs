@@ -1,0 +1,52 @@
+using System;
+using System.Diagnostics;
+using System.Linq;
+using System.Windows.Forms;
+using Microsoft.Win32;
+using SendSMS;
+using Telerik.WinControls.UI;
+using Xunit;
+
+namespace SendSMS.Forms.Tests
+{
+    /// <summary>ClsMain's credentials and RefineString, and FrmSMSReport shown for a reply.</summary>
+    public class FormsTests
+    {
+        [Fact]
+        public void CredentialsSavedAreReadBackAndNothingSavedGivesEmptyStrings()
+        {
+            Registry.CurrentUser.DeleteSubKeyTree("QUAVONO", false);
+            ClsMain.GetRegistryValues(out string user, out string password);
+            Assert.Equal(("", ""), (user, password));
+
+            ClsMain.SaveRegistryValues("ann", "s3cret!");
+            ClsMain.GetRegistryValues(out user, out password);
+            Assert.Equal(("ann", "s3cret!"), (user, password));
+            Registry.CurrentUser.DeleteSubKeyTree("QUAVONO", false);
+        }
+
+        [Fact]
+        public void RefineStringKeepsDigitsAndDots()
+        {
+            Assert.Equal("4477.12.3", ClsMain.RefineString("+44 (77) x.12-a.3"));
+        }
+
+        [Fact]
+        public void TheReportShowsOneRowAPartWithTheSuccessSentenceOnceTheWorkerHasFinished()
+        {
+            using (var report = new FrmSMSReport("1701x,abc"))
+            {
+                report.Show();
+                Control loader = report.Controls["loader"];
+                var clock = Stopwatch.StartNew();
+                while (loader.Visible && clock.ElapsedMilliseconds < 10000) Application.DoEvents();
+
+                Assert.False(loader.Visible);
+                var rows = ((RadGridView)report.Controls["lstData"]).Rows;
+                Assert.Equal(new object[] { "Message(s) submitted sucessfully.", "abc" },
+                             Enumerable.Range(0, rows.Count).Select(i => rows[i].Cells[0].Value));
+                Assert.Equal(30, rows[1].MinHeight);
+            }
+        }
+    }
+}
