@@ -143,4 +143,25 @@ Public Class TextPortalTests
         Assert.Equal(edited, Lines(listed))
     End Sub
 
+    <Fact>
+    Public Sub AboutUsShowsTheAboutBoxAndExitEndsTheProgramFromMenuAndContextMenu()
+        For Each exitItem As Func(Of SMSForm, MenuItem) In {Function(f As SMSForm) f.MenuItem19, Function(f As SMSForm) f.MenuItem25}
+            Dim form As SMSForm = New SMSForm
+            Dim about As String = Nothing
+            Dim user As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler user.Tick, Sub()
+                                      user.Stop()
+                                      Answering(AddressOf form.MenuItem17.PerformClick, Sub(f)
+                                                                                            about = f.Text & ": " & CType(f, AboutUs).Label1.Text
+                                                                                            CType(f, AboutUs).Button1.PerformClick()
+                                                                                        End Sub)
+                                      exitItem(form).PerformClick()
+                                  End Sub
+            user.Start()
+            Application.Run(form)
+            Assert.Equal("About Us: Text Portal", about)
+            Assert.True(form.IsDisposed)
+        Next
+    End Sub
+
 End Class
