@@ -88,19 +88,18 @@ namespace Telerik.WinControls.UI
         readonly RadGridView grid;
         internal GridViewRowCollection(RadGridView grid) { this.grid = grid; }
 
-        public int Count { get { return grid.BaseRows.Count; } }
-        public GridViewRowInfo this[int index] { get { return (GridViewRowInfo)grid.BaseRows[index]; } }
-
         /// <summary>Adds a row of the given cell values, on the grid's own thread.</summary>
-        public GridViewRowInfo Add(params object[] values)
+        public void Add(params object[] values)
         {
             if (grid.InvokeRequired)
-                return (GridViewRowInfo)grid.Invoke(new Func<object[], GridViewRowInfo>(Add), new object[] { values });
+            {
+                grid.Invoke(new Action<object[]>(Add), new object[] { values });
+                return;
+            }
             var row = new GridViewRowInfo();
             row.CreateCells(grid, values);
             grid.OnCreateRow(new GridViewCreateRowEventArgs(row));
             grid.BaseRows.Add(row);
-            return row;
         }
     }
 

@@ -4,7 +4,6 @@ using System.Linq;
 using System.Windows.Forms;
 using Microsoft.Win32;
 using SendSMS;
-using Telerik.WinControls.UI;
 using Xunit;
 
 namespace SendSMS.Forms.Tests
@@ -42,10 +41,9 @@ namespace SendSMS.Forms.Tests
                 while (loader.Visible && clock.ElapsedMilliseconds < 10000) Application.DoEvents();
 
                 Assert.False(loader.Visible);
-                var rows = ((RadGridView)report.Controls["lstData"]).Rows;
-                Assert.Equal(new object[] { "Message(s) submitted sucessfully.", "abc" },
-                             Enumerable.Range(0, rows.Count).Select(i => rows[i].Cells[0].Value));
-                Assert.Equal(30, rows[1].MinHeight);
+                var rows = ((DataGridView)report.Controls["lstData"]).Rows.Cast<DataGridViewRow>();
+                Assert.Equal(new object[] { "Message(s) submitted sucessfully.", "abc" }, rows.Select(row => row.Cells[0].Value));
+                Assert.Equal(30, rows.Last().MinimumHeight);
             }
         }
     }
