@@ -22,15 +22,14 @@ namespace SendSMS
     class ClsData
     {
         /// <summary>
-        /// User name and password go into the query exactly as given, with no encoding. The body
-        /// must be a JSON array of login records, and any network or parse error is rethrown to the
-        /// caller.
+        /// User name and password go into the query URL-encoded. The body must be a JSON array of
+        /// login records, and any network or parse error is rethrown to the caller.
         /// </summary>
         public static List<ClsLogin> GetLoginInfo(string UserName, string Password)
         {
             try
             {
-                string Result = GetJSONResponse(Properties.Settings.Default.Login + "?user=" + UserName + "&password=" + Password);
+                string Result = GetJSONResponse(Properties.Settings.Default.Login + "?user=" + System.Web.HttpUtility.UrlEncode(UserName) + "&password=" + System.Web.HttpUtility.UrlEncode(Password));
                 List<ClsLogin> Info = JsonConvert.DeserializeObject<List<ClsLogin>>(Result);
                 return Info;
             }
@@ -65,7 +64,7 @@ namespace SendSMS
         {
             try
             {
-                return GetJSONResponse(Properties.Settings.Default.GetBalance + "?user=" + UserName + "&password=" + Password);
+                return GetJSONResponse(Properties.Settings.Default.GetBalance + "?user=" + System.Web.HttpUtility.UrlEncode(UserName) + "&password=" + System.Web.HttpUtility.UrlEncode(Password));
             }
             catch (Exception ex)
             {
@@ -95,7 +94,7 @@ namespace SendSMS
         {
             try
             {
-                string Result = GetJSONResponse(Properties.Settings.Default.Countries + "?user=" + ClsMain.UserName + "&password=" + ClsMain.Password);
+                string Result = GetJSONResponse(Properties.Settings.Default.Countries + "?user=" + System.Web.HttpUtility.UrlEncode(ClsMain.UserName) + "&password=" + System.Web.HttpUtility.UrlEncode(ClsMain.Password));
                 List<ClsCountries> Countries = JsonConvert.DeserializeObject<List<ClsCountries>>(Result);
 
                 return Countries;
@@ -142,7 +141,7 @@ namespace SendSMS
         {
             try
             {
-                string Result = GetJSONResponse(Properties.Settings.Default.ContactGroups + "?user=" + ClsMain.UserName + "&password=" + ClsMain.Password);
+                string Result = GetJSONResponse(Properties.Settings.Default.ContactGroups + "?user=" + System.Web.HttpUtility.UrlEncode(ClsMain.UserName) + "&password=" + System.Web.HttpUtility.UrlEncode(ClsMain.Password));
                 List<ClsGroups> Groups = JsonConvert.DeserializeObject<List<ClsGroups>>(Result);
                 return Groups;
             }
@@ -160,7 +159,7 @@ namespace SendSMS
         {
             try
             {
-                string Result = GetJSONResponse(Properties.Settings.Default.GroupContacts + "?user=" + ClsMain.UserName + "&password=" + ClsMain.Password + "&groupID=" + GroupID);
+                string Result = GetJSONResponse(Properties.Settings.Default.GroupContacts + "?user=" + System.Web.HttpUtility.UrlEncode(ClsMain.UserName) + "&password=" + System.Web.HttpUtility.UrlEncode(ClsMain.Password) + "&groupID=" + GroupID);
                 List<ClsContacts> Contact = JsonConvert.DeserializeObject<List<ClsContacts>>(Result);
                 return Contact;
             }
@@ -174,7 +173,7 @@ namespace SendSMS
         {
             try
             {
-                string Result = GetJSONResponse(Properties.Settings.Default.Drafts + "?user=" + ClsMain.UserName + "&password=" + ClsMain.Password);
+                string Result = GetJSONResponse(Properties.Settings.Default.Drafts + "?user=" + System.Web.HttpUtility.UrlEncode(ClsMain.UserName) + "&password=" + System.Web.HttpUtility.UrlEncode(ClsMain.Password));
                 List<ClsDrafts> Drafts = JsonConvert.DeserializeObject<List<ClsDrafts>>(Result);
                 return Drafts;
             }
@@ -188,7 +187,7 @@ namespace SendSMS
         {
             try
             {
-                string Result = GetJSONResponse(Properties.Settings.Default.Inbox + "?user=" + ClsMain.UserName + "&password=" + ClsMain.Password);
+                string Result = GetJSONResponse(Properties.Settings.Default.Inbox + "?user=" + System.Web.HttpUtility.UrlEncode(ClsMain.UserName) + "&password=" + System.Web.HttpUtility.UrlEncode(ClsMain.Password));
                 List<ClsInbox> Inbox = JsonConvert.DeserializeObject<List<ClsInbox>>(Result);
                 return Inbox;
             }
@@ -206,7 +205,7 @@ namespace SendSMS
         {
             try
             {
-                string Result = GetJSONResponse(Properties.Settings.Default.SMSReport + "?user=" + ClsMain.UserName + "&password=" + ClsMain.Password + "&page=" + PageNumber + "&status="+ Status);
+                string Result = GetJSONResponse(Properties.Settings.Default.SMSReport + "?user=" + System.Web.HttpUtility.UrlEncode(ClsMain.UserName) + "&password=" + System.Web.HttpUtility.UrlEncode(ClsMain.Password) + "&page=" + PageNumber + "&status="+ Status);
                 List<ClsSMSReport> Reports = JsonConvert.DeserializeObject<List<ClsSMSReport>>(Result);
                 return Reports;
             }
@@ -224,7 +223,7 @@ namespace SendSMS
         {
             try
             {
-                string Result = GetJSONResponse(Properties.Settings.Default.SMSReport + "?user=" + ClsMain.UserName + "&password=" + ClsMain.Password + "&status=" + Status + "&count=y");
+                string Result = GetJSONResponse(Properties.Settings.Default.SMSReport + "?user=" + System.Web.HttpUtility.UrlEncode(ClsMain.UserName) + "&password=" + System.Web.HttpUtility.UrlEncode(ClsMain.Password) + "&status=" + Status + "&count=y");
                 long Count = 0;
                 try
                 {
@@ -243,13 +242,13 @@ namespace SendSMS
         }
 
         /// <summary>
-        /// Only the message text is URL-encoded, which turns its Unicode characters into ASCII
-        /// percent escapes before the body is ASCII-encoded. ContactGroups, MessageType and
-        /// SenderID are inserted as passed.
+        /// The credentials, the sender id and the message text are URL-encoded, which turns the
+        /// text's Unicode characters into ASCII percent escapes before the body is ASCII-encoded.
+        /// ContactGroups and MessageType are inserted as passed.
         /// </summary>
         public static string SendBulkSMS(string ContactGroups, string MessageType, string SenderID, string SMSText)
         {
-            string Parameters = "user=" + ClsMain.UserName + "&passwd=" + ClsMain.Password + "&ContactGroups=" + ContactGroups + "&Type=" + MessageType + "&message=" + System.Web.HttpUtility.UrlEncode(SMSText) + "&senderid=" + SenderID;
+            string Parameters = "user=" + System.Web.HttpUtility.UrlEncode(ClsMain.UserName) + "&passwd=" + System.Web.HttpUtility.UrlEncode(ClsMain.Password) + "&ContactGroups=" + ContactGroups + "&Type=" + MessageType + "&message=" + System.Web.HttpUtility.UrlEncode(SMSText) + "&senderid=" + System.Web.HttpUtility.UrlEncode(SenderID);
             HttpWebRequest http = (HttpWebRequest)WebRequest.Create(Properties.Settings.Default.SendBulkSMS);
             System.Text.ASCIIEncoding encoding = new System.Text.ASCIIEncoding();
             byte[] data = encoding.GetBytes(Parameters);
@@ -286,11 +285,11 @@ namespace SendSMS
 
         /// <summary>
         /// Same POST sequence as SendBulkSMS, but to the single-send address and with a
-        /// mobilenumber field; MobileNumbers is inserted as passed.
+        /// mobilenumber field; MobileNumbers is URL-encoded too.
         /// </summary>
         public static string SendSMS(string MobileNumbers, string MessageType, string SenderID, string SMSText)
         {
-            string Parameters = "user=" + ClsMain.UserName + "&passwd=" + ClsMain.Password + "&mobilenumber=" + MobileNumbers + "&Type=" + MessageType + "&message=" + System.Web.HttpUtility.UrlEncode(SMSText) + "&senderid=" + SenderID;
+            string Parameters = "user=" + System.Web.HttpUtility.UrlEncode(ClsMain.UserName) + "&passwd=" + System.Web.HttpUtility.UrlEncode(ClsMain.Password) + "&mobilenumber=" + System.Web.HttpUtility.UrlEncode(MobileNumbers) + "&Type=" + MessageType + "&message=" + System.Web.HttpUtility.UrlEncode(SMSText) + "&senderid=" + System.Web.HttpUtility.UrlEncode(SenderID);
             HttpWebRequest http = (HttpWebRequest)WebRequest.Create(Properties.Settings.Default.SendSMS);
             System.Text.ASCIIEncoding encoding = new System.Text.ASCIIEncoding();
             byte[] data = encoding.GetBytes(Parameters);

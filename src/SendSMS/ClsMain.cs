@@ -21,7 +21,7 @@ namespace SendSMS
         public static void SaveRegistryValues(string UserName, string Password)
         {
             Registry.SetValue("HKEY_CURRENT_USER\\QUAVONO", "User", UserName);
-            string str_password = Convert.ToBase64String(Encoding.Unicode.GetBytes(Password)).ToString();
+            string str_password = Convert.ToBase64String(ProtectedData.Protect(Encoding.Unicode.GetBytes(Password), null, DataProtectionScope.CurrentUser)).ToString();
             Registry.SetValue("HKEY_CURRENT_USER\\QUAVONO", "Password", str_password);
         }
         public static void GetRegistryValues(out string UserName, out string Password)
@@ -30,7 +30,7 @@ namespace SendSMS
             {
                 UserName = Registry.GetValue("HKEY_CURRENT_USER\\QUAVONO", "User", "").ToString();
                 string str_password = Registry.GetValue("HKEY_CURRENT_USER\\QUAVONO", "Password", "").ToString();
-                Password = Encoding.Unicode.GetString(Convert.FromBase64String(str_password));
+                Password = Encoding.Unicode.GetString(ProtectedData.Unprotect(Convert.FromBase64String(str_password), null, DataProtectionScope.CurrentUser));
             }
             catch
             {

@@ -50,10 +50,11 @@ namespace SendSMS
                 {
                     // For example, the reply "1701x,abc" yields two rows: the success sentence and
                     // "abc".
+                    // Each row is added on the grid's own thread, not the worker's.
                     if (AllRes[i].StartsWith("1701"))
-                        lstData.Rows.Add("Message(s) submitted sucessfully.");
+                        lstData.Invoke((MethodInvoker)delegate { lstData.Rows.Add("Message(s) submitted sucessfully."); });
                     else
-                        lstData.Rows.Add(AllRes[i]);
+                        lstData.Invoke((MethodInvoker)delegate { lstData.Rows.Add(AllRes[i]); });
                 }
             }
             catch (Exception) { }

@@ -1,6 +1,7 @@
 // Stand-in for Telerik UI for WinForms, which no registry serves: only the types and members that
 // FrmSMSReport and its designer use, built on Windows Forms controls. RadGridView is a
-// DataGridView whose Rows.Add may be called from any thread and raises CreateRow for each row.
+// DataGridView whose Rows.Add, like any control's, works only on the grid's own thread and raises
+// CreateRow for each row.
 using System;
 using System.Windows.Forms;
 
@@ -88,14 +89,11 @@ namespace Telerik.WinControls.UI
         readonly RadGridView grid;
         internal GridViewRowCollection(RadGridView grid) { this.grid = grid; }
 
-        /// <summary>Adds a row of the given cell values, on the grid's own thread.</summary>
+        /// <summary>Adds a row of the given cell values; called from another thread, it throws.</summary>
         public void Add(params object[] values)
         {
             if (grid.InvokeRequired)
-            {
-                grid.Invoke(new Action<object[]>(Add), new object[] { values });
-                return;
-            }
+                throw new InvalidOperationException("Cross-thread operation not valid: " + grid.Name + " accessed from a thread other than the one it was created on.");
             var row = new GridViewRowInfo();
             row.CreateCells(grid, values);
             grid.OnCreateRow(new GridViewCreateRowEventArgs(row));

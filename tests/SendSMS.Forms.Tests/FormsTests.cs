@@ -21,6 +21,8 @@ namespace SendSMS.Forms.Tests
             ClsMain.SaveRegistryValues("ann", "s3cret!");
             ClsMain.GetRegistryValues(out user, out password);
             Assert.Equal(("ann", "s3cret!"), (user, password));
+            string stored = (string)Registry.GetValue("HKEY_CURRENT_USER\\QUAVONO", "Password", "");
+            Assert.NotEqual(Convert.ToBase64String(System.Text.Encoding.Unicode.GetBytes("s3cret!")), stored);
             Registry.CurrentUser.DeleteSubKeyTree("QUAVONO", false);
         }
 
