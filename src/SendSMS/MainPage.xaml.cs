@@ -62,6 +62,7 @@ namespace SendSms
                         timer.Stop();
                         System.IO.Stream str = TitleContainer.OpenStream("menu.wav");
                         SoundEffect effect = SoundEffect.FromStream(str);
+                        str.Close();
 
                         // XNA sound needs the framework dispatcher pumped before Play when used
                         // from Silverlight.
@@ -84,8 +85,6 @@ namespace SendSms
             }
             // 更新界面显示 
             this.txtCountDown.Text = Saat + " : " + Dakika + " : " + Saniye;
-           
-            if (NavigationService.CanGoBack) NavigationService.GoBack();
 
         }
 

@@ -53,10 +53,11 @@ namespace SendSms
         }
 
         /// <summary>
-        /// Fills the fields from storage when the button loads, so the page shows the last saved
-        /// values.
+        /// Fills the fields from storage the first time the button loads, so the page shows the last
+        /// saved values; coming back from the contact picker keeps the picked number and the edits.
         /// </summary>
         private void button2_Loaded(object sender, RoutedEventArgs e) {
+            button2.Loaded -= button2_Loaded;
             txtCountDownHH.Text = SettingsClass.CountDownHour;
             txtCountdownMM.Text = SettingsClass.CountDownMinute;
             txtCountDown.Text = SettingsClass.CountDownTime;
