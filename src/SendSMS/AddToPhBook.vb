@@ -243,8 +243,8 @@ Public Class AddToPhBook
             MsgBox("Please Complete All Entries")
         Else
             Dim phno As String
-            ' Dashes are removed only for the numeric test; the stored record keeps the number as
-            ' typed. The designer caps the field at 15 characters.
+            ' Dashes are removed only for the numeric and duplicate tests; the stored record keeps
+            ' the number as typed. The designer caps the field at 15 characters.
             phno = Replace(TextBox2.Text, "-", "")
             ' IsNumeric also accepts forms such as "1.5" or "+15", so this checks format loosely,
             ' not length or digits only.
@@ -269,10 +269,10 @@ Public Class AddToPhBook
                     oread = System.IO.File.OpenText(strFilepath)
                     str = oread.ReadToEnd()
 
-                    ' The typed number is searched for anywhere in the whole file text, dashes
-                    ' included. A match inside a longer number, a name or a provider also counts
-                    ' as existing, while the same digits with different dashes do not.
-                    If InStr(str, TextBox2.Text, CompareMethod.Text) = 0 Then
+                    ' The typed number, dashes removed, is searched for as a whole number field
+                    ' (between two tabs) of the file text, dashes removed, so the same digits with
+                    ' other dashes count as existing and a part of a longer number does not.
+                    If InStr(Replace(str, "-", ""), vbTab & phno & vbTab, CompareMethod.Text) = 0 Then
                         ' The reader must be closed before AppendText opens the same file for
                         ' writing. While it stays open, the append fails with a sharing error.
                         oread.Close()

@@ -23,13 +23,12 @@ Partial Public Class Form3
     Public Shared str1 As String
 
     ' The list is read again each time the form is shown, so contacts added or edited since then
-    ' appear; the chosen line stays selected while it is still in the file.
+    ' appear, with nothing chosen.
     Private Sub Form3_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         If Me.Visible Then LoadPhoneBook()
     End Sub
 
     Private Sub LoadPhoneBook()
-        Dim selected As Object = ListBox1.SelectedItem
         Dim strFilepath As String = Directory.GetCurrentDirectory() & "\MyPhoneBook.sms"
         ListBox1.Items.Clear()
         If File.Exists(strFilepath) Then
@@ -39,7 +38,6 @@ Partial Public Class Form3
             End While
             oread.Close()
         End If
-        ListBox1.SelectedItem = selected
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, ListBox1.DoubleClick

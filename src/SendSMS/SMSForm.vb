@@ -15,7 +15,7 @@ Partial Public Class SMSForm
 
     ''' <summary>
     ''' These dialogs are created once with the form and reused. ShowDialog hides them rather than
-    ''' disposing them, so a selection in PH is still there the next time it opens.
+    ''' disposing them; PH reloads its list each time it opens, with nothing chosen.
     ''' </summary>
     Private PH As Form3 = New Form3
     Private A2P As AddToPhBook = New AddToPhBook
@@ -440,10 +440,10 @@ Partial Public Class SMSForm
                 SR.Close()
                 FS.Close()
 
-                ' This is a case-insensitive substring test over the whole file. A value contained
-                ' in any stored line is not appended again; for example "ann" is skipped when
-                ' "Joanna" is stored.
-                If InStr(str, ComboBox2.Text, CompareMethod.Text) = 0 Then
+                ' This is a case-insensitive test for a whole stored line. A value already stored
+                ' is not appended again; for example "ann" is skipped when "Ann" is stored, but not
+                ' when only "Joanna" is.
+                If InStr(vbCrLf & str & vbCrLf, vbCrLf & ComboBox2.Text & vbCrLf, CompareMethod.Text) = 0 Then
                     FS = New FileStream(strpath & sFileName, FileMode.Append, FileAccess.Write)
                     'attach a writer to it
                     SW = New System.IO.StreamWriter(FS)
@@ -504,7 +504,7 @@ Partial Public Class SMSForm
                 SR.Close()
                 FS.Close()
 
-                If InStr(str, ComboBox3.Text, CompareMethod.Text) = 0 Then
+                If InStr(vbCrLf & str & vbCrLf, vbCrLf & ComboBox3.Text & vbCrLf, CompareMethod.Text) = 0 Then
                     FS = New FileStream(strpath & sFileName, FileMode.Append, FileAccess.Write)
                     'attach a writer to it
                     SW = New System.IO.StreamWriter(FS)

@@ -85,13 +85,19 @@ Public Class TextPortalTests
         File.WriteAllLines("MyPhoneBook.sms", {"Ann" & vbTab & "555-1234" & vbTab & "Sprint", "Bob" & vbTab & "555-7777" & vbTab & "Telus"})
         Dim form As SMSForm = Start()
 
+        Dim book As Form3 = Nothing
         Answering(AddressOf form.Button2.PerformClick, Sub(f)
-                                                           Dim book As Form3 = CType(f, Form3)
+                                                           book = CType(f, Form3)
                                                            book.ListBox1.SelectedIndex = 1
                                                            book.Button1.PerformClick()
                                                        End Sub)
         Assert.Equal("555-7777", form.TextBox1.Text)
         Assert.Equal("Telus", form.ComboBox1.SelectedItem)
+
+        form.TextBox1.Text = "555-4321"
+        book.DialogResult = DialogResult.None ' as .NET's ShowDialog does, and Mono's does not
+        Answering(AddressOf form.Button2.PerformClick, Sub(f) f.Close())
+        Assert.Equal("555-4321", form.TextBox1.Text)
     End Sub
 
     <Fact>
