@@ -371,20 +371,20 @@ Partial Public Class SMSForm
 
         If IsNumeric(Cell) And IsNumeric(MyCel) Then
 
-            Dim prov_index, myCel_, myName_, message_, reply_, carrier_
+            Dim message_, mode_, myName_, cell_, reply_, carrier_
             Dim URL As String
 
             ' SelectedIndex is sent as the carrier code. Index 0 is the placeholder, so carriers
             ' count from 1 in the order they are added at load. Inserting or reordering entries
             ' there changes the code the gateway receives.
             provider = ComboBox1.SelectedIndex
-            myCel_ = 1
+            mode_ = 1
             myName_ = ComboBox2.Text
-            message_ = TextBox1.Text
+            cell_ = TextBox1.Text
             ' The reply suffix travels inside the message parameter, after the user's text.
             reply_ = " Reply to " + ComboBox3.Text + " sent by textportal.example"
             carrier_ = provider
-            prov_index = TextBox3.Text
+            message_ = TextBox3.Text
 
             Dim Flags, TargetFrameName, PostData, Headers 'do not care
             Flags = 0
@@ -396,8 +396,8 @@ Partial Public Class SMSForm
             ' carries the carrier index, and message carries the TextBox3 text followed by the
             ' reply suffix. User text is escaped; the carrier index is an integer and needs no
             ' escaping.
-            URL = "http://www.textportal.example/gateway.php?mode=" & myCel_ & "&name=" & Uri.EscapeDataString(myName_) & "&cell=" & Uri.EscapeDataString(message_) & _
-            "&mobile=" & carrier_ & "&message=" & Uri.EscapeDataString(prov_index & reply_) & ""
+            URL = "http://www.textportal.example/gateway.php?mode=" & mode_ & "&name=" & Uri.EscapeDataString(myName_) & "&cell=" & Uri.EscapeDataString(cell_) & _
+            "&mobile=" & carrier_ & "&message=" & Uri.EscapeDataString(message_ & reply_) & ""
 
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
             AxWebBrowser3.Navigate(URL, Flags, TargetFrameName, PostData, Headers)
