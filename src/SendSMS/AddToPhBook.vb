@@ -228,8 +228,6 @@ Public Class AddToPhBook
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim ynew As New Form3
-        ynew.Activate()
         Me.Close()
 
     End Sub

@@ -216,7 +216,6 @@ Partial Public Class EditPhoneBook
         CmbProvider.Items.Add("Western Wireless")
         CmbProvider.Items.Add("Wyndtell")
 
-        Dim Frm As New Form3
         ' The provider list must be filled before this line so the saved provider text can match
         ' an item. Providers are matched by their exact text, so renaming an item in the list
         ' would stop older entries from being selected.
