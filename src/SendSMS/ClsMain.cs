@@ -21,7 +21,7 @@ namespace SendSMS
         public static void SaveRegistryValues(string UserName, string Password)
         {
             Registry.SetValue("HKEY_CURRENT_USER\\QUAVONO", "User", UserName);
-            string str_password = Convert.ToBase64String(ProtectedData.Protect(Encoding.Unicode.GetBytes(Password), null, DataProtectionScope.CurrentUser)).ToString();
+            string str_password = Convert.ToBase64String(ProtectedData.Protect(Encoding.Unicode.GetBytes(Password), null, DataProtectionScope.CurrentUser));
             Registry.SetValue("HKEY_CURRENT_USER\\QUAVONO", "Password", str_password);
         }
         public static void GetRegistryValues(out string UserName, out string Password)
