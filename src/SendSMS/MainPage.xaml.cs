@@ -121,7 +121,7 @@ namespace SendSms
                Dakika = Convert.ToInt32(SettingsClass.CountDownMinute);
                Saniye = Convert.ToInt32(SettingsClass.CountDownTime);
             }
-            this.StartTimer(Convert.ToInt32(Saat),Convert.ToInt32(Dakika),Convert.ToInt32(Saniye));
+            this.StartTimer(Saat,Dakika,Saniye);
             this.button1.Visibility = System.Windows.Visibility.Collapsed;
             this.btnCancel.Visibility = System.Windows.Visibility.Visible;
 
