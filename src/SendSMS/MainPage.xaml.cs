@@ -29,7 +29,7 @@ namespace SendSms
         public MainPage()
         {
             InitializeComponent();
-            timer.Tick += new EventHandler(CancelEvent);
+            timer.Tick += new EventHandler(TickEvent);
         }
 
 
@@ -55,7 +55,7 @@ namespace SendSms
         /// 1:00:00 becomes 0:59:59. At 0:0:0 it stops the timer, plays the sound and offers the
         /// message.
         /// </summary>
-        void CancelEvent(object sender, EventArgs e) {
+        void TickEvent(object sender, EventArgs e) {
             if (Saniye ==0) {
                 if (Dakika == 0) {
                     if (Saat == 0) {
