@@ -24,7 +24,7 @@ namespace SendSms
         /// </summary>
         int Saat = Convert.ToInt32(SettingsClass.CountDownHour);
         int Dakika = Convert.ToInt32(SettingsClass.CountDownMinute);
-        int Saniye = Convert.ToInt32(SettingsClass.CountDownTime);
+        int Saniye = Convert.ToInt32(SettingsClass.CountDownSecond);
 
         public MainPage()
         {
@@ -105,7 +105,7 @@ namespace SendSms
         }
 
         private void PhoneApplicationPage_Loaded(object sender, RoutedEventArgs e) {
-            this.txtCountDown.Text = SettingsClass.CountDownHour + ": " + SettingsClass.CountDownMinute + ": " + SettingsClass.CountDownTime;
+            this.txtCountDown.Text = SettingsClass.CountDownHour + ": " + SettingsClass.CountDownMinute + ": " + SettingsClass.CountDownSecond;
             this.txtMessageBody.Text = SettingsClass.MessageBody;
             this.txtMessageTo.Text = SettingsClass.MessageTo;
         }
@@ -119,7 +119,7 @@ namespace SendSms
             if (Saat<=0 && Dakika <=0 && Saniye <=0) {
                Saat = Convert.ToInt32(SettingsClass.CountDownHour);
                Dakika = Convert.ToInt32(SettingsClass.CountDownMinute);
-               Saniye = Convert.ToInt32(SettingsClass.CountDownTime);
+               Saniye = Convert.ToInt32(SettingsClass.CountDownSecond);
             }
             this.StartTimer(Saat,Dakika,Saniye);
             this.button1.Visibility = System.Windows.Visibility.Collapsed;
@@ -173,7 +173,7 @@ namespace SendSms
             timer.Stop();
             Saat = Convert.ToInt32(SettingsClass.CountDownHour);
             Dakika = Convert.ToInt32(SettingsClass.CountDownMinute);
-            Saniye = Convert.ToInt32(SettingsClass.CountDownTime);
+            Saniye = Convert.ToInt32(SettingsClass.CountDownSecond);
             UpdateEvent(null,null);
             SendSMess();
                

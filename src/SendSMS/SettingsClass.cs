@@ -16,7 +16,7 @@ namespace SendSms
         public static IsolatedStorageSettings isolatedStore = IsolatedStorageSettings.ApplicationSettings;
 
         const string MessageBodyKeyName = "MessageBody";
-        const string CountDownTimeKeyName = "CountDownTime";
+        const string CountDownSecondKeyName = "CountDownTime";
         const string CountDownHourKeyName = "CountDownHour";
         const string CountDownMinuteKeyName = "CountDownMinute";
         const string MessageToKeyName = "MessageTo";
@@ -28,7 +28,7 @@ namespace SendSms
         /// Seconds part of the countdown, stored as text so it can be fed straight to a text box
         /// and parsed with Convert.ToInt32.
         /// </summary>
-        const string CountDownTimeDefault = "0";
+        const string CountDownSecondDefault = "0";
         const string CountDownHourDefault = "0";
         const string CountDownMinuteDefault = "0";
         const string MessageToDefault = "";
@@ -92,15 +92,15 @@ namespace SendSms
             }
         }
 
-        public static string CountDownTime
+        public static string CountDownSecond
         {
             get
             {
-                return GetValueOrDefault<string>(CountDownTimeKeyName, CountDownTimeDefault);
+                return GetValueOrDefault<string>(CountDownSecondKeyName, CountDownSecondDefault);
             }
             set
             {
-                AddOrUpdateValue(CountDownTimeKeyName, value);
+                AddOrUpdateValue(CountDownSecondKeyName, value);
                 Save();
             }
         }

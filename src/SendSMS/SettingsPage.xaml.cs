@@ -43,7 +43,7 @@ namespace SendSms
         private void button2_Click(object sender, RoutedEventArgs e) {
             SettingsClass.CountDownMinute = txtCountdownMM.Text;
             SettingsClass.CountDownHour = txtCountDownHH.Text;
-            SettingsClass.CountDownTime = txtCountDown.Text;
+            SettingsClass.CountDownSecond = txtCountDown.Text;
             SettingsClass.MessageBody = txtMessageBody.Text;
             SettingsClass.MessageTo = txtMessageTo.Text;
             SettingsClass.Save();
@@ -60,7 +60,7 @@ namespace SendSms
             button2.Loaded -= button2_Loaded;
             txtCountDownHH.Text = SettingsClass.CountDownHour;
             txtCountdownMM.Text = SettingsClass.CountDownMinute;
-            txtCountDown.Text = SettingsClass.CountDownTime;
+            txtCountDown.Text = SettingsClass.CountDownSecond;
             txtMessageBody.Text = SettingsClass.MessageBody;
             txtMessageTo.Text = SettingsClass.MessageTo;
         }
