@@ -15,9 +15,9 @@ Public Class AddToPhBook
 
     Dim oFile As System.IO.File
     ''' <summary>
-    ''' Holds only the one record being added, not the contents of the file.
+    ''' The one contact line being added.
     ''' </summary>
-    Dim EntireFile As String
+    Dim NewEntry As String
     Dim oWrite As System.IO.StreamWriter
     Dim oread As System.IO.StreamReader
     Dim dirpath As String
@@ -233,7 +233,7 @@ Public Class AddToPhBook
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim fok As Boolean
+        Dim numberOk As Boolean
 
         ' Trim makes a name or number of only spaces count as empty. The list is DropDownList, so
         ' the placeholder is the only unusable choice.
@@ -246,10 +246,10 @@ Public Class AddToPhBook
             phno = Replace(TextBox2.Text, "-", "")
             ' IsNumeric also accepts forms such as "1.5" or "+15", so this checks format loosely,
             ' not length or digits only.
-            fok = IsNumeric(phno)
-            If fok = True Then
+            numberOk = IsNumeric(phno)
+            If numberOk = True Then
                 ' One record per line, with fields split by tabs: name, number, provider.
-                EntireFile = TextBox1.Text & vbTab & TextBox2.Text & vbTab & ComboBox1.SelectedItem
+                NewEntry = TextBox1.Text & vbTab & TextBox2.Text & vbTab & ComboBox1.SelectedItem
                 ' This is the process working directory at the time of the click, not necessarily
                 ' the program's folder, so the file follows whatever directory is current.
                 dirpath = System.IO.Directory.GetCurrentDirectory()
@@ -260,7 +260,7 @@ Public Class AddToPhBook
                 ' The first contact creates the file, so there is nothing to check for duplicates.
                 If Not System.IO.File.Exists(strFilepath) Then
                     oWrite = System.IO.File.CreateText(strFilepath)
-                    oWrite.WriteLine(EntireFile)
+                    oWrite.WriteLine(NewEntry)
                     oWrite.Close()
                     MsgBox("Contact Added")
                 Else
@@ -275,7 +275,7 @@ Public Class AddToPhBook
                         ' writing. While it stays open, the append fails with a sharing error.
                         oread.Close()
                         oWrite = System.IO.File.AppendText(strFilepath)
-                        oWrite.WriteLine(EntireFile)
+                        oWrite.WriteLine(NewEntry)
                         oWrite.Close()
                         MsgBox("Contact Added")
                     Else
